@@ -4,10 +4,14 @@
  * Pango has by then cached the collection's empty font list, so every Font made from it
  * throws FontFamilyNotFound when it is measured. After each file is added, this sets that
  * config's map to NULL and back, which makes Pango read the font list again.
+ * libgdiplus also frees a collection, with its config and map, when the collection is
+ * finalized, while the Fonts made from it (on the forms' labels) still draw with it; so Mono's
+ * look-up of GdipDeletePrivateFontCollection is answered with a function that keeps it.
  * Built by stubs/start and .ci/run: gcc -shared -fPIC -o fontfix.so fontfix.c -ldl */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <stdlib.h>
+#include <string.h>
 
 typedef struct _FcConfig FcConfig;
 typedef struct _PangoFcFontMap PangoFcFontMap;
@@ -53,4 +57,20 @@ FcBool FcConfigAppFontAddFile(FcConfig *config, const unsigned char *file)
             real_set_config(p->map, config);
         }
     return added;
+}
+
+static int keep_collection(void *collection)
+{
+    (void)collection;
+    return 0; /* Ok */
+}
+
+void *dlsym(void *handle, const char *name)
+{
+    static void *(*real)(void *, const char *);
+    if (!real)
+        real = (void *(*)(void *, const char *))dlvsym(RTLD_NEXT, "dlsym", "GLIBC_2.2.5");
+    if (strcmp(name, "GdipDeletePrivateFontCollection") == 0)
+        return (void *)keep_collection;
+    return real(handle, name);
 }
