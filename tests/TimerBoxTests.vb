@@ -1,0 +1,61 @@
+Public Class TimerBoxTests
+    ''' <summary>Stores the values as Form1 does and opens the timer box, here without a modal loop.</summary>
+    Private Function OpenBox(hours As String, mins As String, act As String) As Power_Control_Timer.Showtimer
+        App.Settings.hours = hours
+        App.Settings.mins = mins
+        App.Settings.secs = "0"
+        App.Settings.act = act
+        Dim box = App.Forms.Showtimer
+        box.Show()
+        Return box
+    End Function
+
+    <Fact>
+    Sub CountsAMinuteWhenTheSecondsReachZeroAndSixtyMinutesAsAnHour()
+        OnUiThread(Sub()
+                       Dim box = OpenBox("2", "5", "ShutDown")
+                       Tick(box, 60)
+                       Assert.Equal("1|00|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Tick(box, 1)
+                       Assert.Equal("0|1|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Assert.True(box.Timer1.Enabled)
+                       Tick(box, 59 * 61)
+                       Assert.Equal("60", box.minlbl.Text)
+                       Tick(box, 1)
+                       Assert.Equal("0|1", box.minlbl.Text & "|" & box.hourlbl.Text)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Sub HoursAndMinutesTargetFiresOnlyWhenBothMatch()
+        File.Delete(LogPath)
+        Dim firedAt As String = Nothing
+        OnUiThread(Sub()
+                       Dim box = OpenBox("1", "5", "Lock")
+                       For i = 1 To 70 * 61
+                           Tick(box, 1)
+                           If Not box.Timer1.Enabled Then Exit For
+                       Next
+                       firedAt = box.hourlbl.Text & ":" & box.minlbl.Text
+                   End Sub)
+        Assert.Equal("1:5", firedAt)
+        Assert.Equal("Rundll32.exe user32.dll,LockWorkStation", WaitForLog())
+    End Sub
+
+    <Fact>
+    Sub RemainingTimeText()
+        Dim texts As New List(Of String)
+        OnUiThread(Sub()
+                       For Each time In {"1:5", "2:5", ":1", ":5"}
+                           Dim box = OpenBox(time.Split(":"c)(0), time.Split(":"c)(1), "Restart")
+                           texts.Add(box.Label1.Text.Substring(box.Label1.Text.IndexOf(" in ")))
+                           If time = ":5" Then
+                               Tick(box, 2 * 61)
+                               texts.Add(box.Label1.Text.Substring(box.Label1.Text.IndexOf(" in ")))
+                           End If
+                           box.Dispose()
+                       Next
+                   End Sub)
+        Assert.Equal({" in 1hr 5mins", " in 2hrs 5mins", " in 1min", " in 5mins", " in 3mins"}, texts)
+    End Sub
+End Class
