@@ -7,7 +7,7 @@
  * libgdiplus also frees a collection, with its config and map, when the collection is
  * finalized, while the Fonts made from it (on the forms' labels) still draw with it; so Mono's
  * look-up of GdipDeletePrivateFontCollection is answered with a function that keeps it.
- * Built by stubs/start and .ci/run: gcc -shared -fPIC -o fontfix.so fontfix.c -ldl */
+ * Built by stubs/start (which the tests run through): gcc -shared -fPIC -o fontfix.so fontfix.c -ldl */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <stdlib.h>
