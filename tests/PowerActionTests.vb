@@ -15,10 +15,7 @@ Public Class PowerActionTests
                                       Dim box = App.Forms.Showtimer
                                       If Not box.Visible Then Return False
                                       stored = String.Join("|", App.Settings.hours, App.Settings.mins, App.Settings.secs, App.Settings.act)
-                                      For i = 1 To 100
-                                          If Not box.Timer1.Enabled Then Exit For
-                                          Tick(box, 1)
-                                      Next
+                                      TickUntilStopped(box, 100)
                                       Return True
                                   End Function, Sub() Raise(main.Controls.Find(panel, True).Single(), "OnClick"))
                    End Sub)

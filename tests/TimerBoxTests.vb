@@ -1,15 +1,4 @@
 Public Class TimerBoxTests
-    ''' <summary>Stores the values as Form1 does and opens the timer box, here without a modal loop.</summary>
-    Private Function OpenBox(hours As String, mins As String, act As String) As Power_Control_Timer.Showtimer
-        App.Settings.hours = hours
-        App.Settings.mins = mins
-        App.Settings.secs = "0"
-        App.Settings.act = act
-        Dim box = App.Forms.Showtimer
-        box.Show()
-        Return box
-    End Function
-
     <Fact>
     Sub CountsAMinuteWhenTheSecondsReachZeroAndSixtyMinutesAsAnHour()
         OnUiThread(Sub()
@@ -32,10 +21,7 @@ Public Class TimerBoxTests
         Dim firedAt As String = Nothing
         OnUiThread(Sub()
                        Dim box = OpenBox("1", "5", "Lock")
-                       For i = 1 To 70 * 61
-                           Tick(box, 1)
-                           If Not box.Timer1.Enabled Then Exit For
-                       Next
+                       TickUntilStopped(box, 70 * 61)
                        firedAt = box.hourlbl.Text & ":" & box.minlbl.Text
                    End Sub)
         Assert.Equal("1:5", firedAt)

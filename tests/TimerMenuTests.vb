@@ -1,12 +1,7 @@
 Public Class TimerMenuTests
     ''' <summary>Opens the timer box's menu from its button, as a user does, and runs use on it.</summary>
     Private Sub WithMenu(use As Action(Of Power_Control_Timer.Tmenu))
-        App.Settings.hours = ""
-        App.Settings.mins = "5"
-        App.Settings.secs = "0"
-        App.Settings.act = "ShutDown"
-        Dim box = App.Forms.Showtimer
-        box.Show()
+        Dim box = OpenBox("", "5", "ShutDown")
         WhileModal(Function()
                        If Not App.Forms.Tmenu.Visible Then Return False
                        use(App.Forms.Tmenu)

@@ -66,6 +66,25 @@ Module Ui
         Next
     End Sub
 
+    ''' <summary>Ticks the timer box until its timer stops, at most that many times.</summary>
+    Sub TickUntilStopped(box As Power_Control_Timer.Showtimer, most As Integer)
+        For i = 1 To most
+            If Not box.Timer1.Enabled Then Exit For
+            Tick(box, 1)
+        Next
+    End Sub
+
+    ''' <summary>Stores the values as Form1 does and opens the timer box, here without a modal loop.</summary>
+    Function OpenBox(hours As String, mins As String, act As String) As Power_Control_Timer.Showtimer
+        App.Settings.hours = hours
+        App.Settings.mins = mins
+        App.Settings.secs = "0"
+        App.Settings.act = act
+        Dim box = App.Forms.Showtimer
+        box.Show()
+        Return box
+    End Function
+
     ''' <summary>The lines the stand-ins log, once there are that many (they run as processes of their own).</summary>
     Function WaitForLog(Optional lines As Integer = 1) As String
         Dim deadline = DateTime.Now.AddSeconds(10)
