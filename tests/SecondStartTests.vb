@@ -14,14 +14,22 @@ Public Class SecondStartTests
         Dim first = Process.Start(start)
         Dim second As Process = Nothing
         Try
-            Assert.NotEmpty(Xdotool("search --sync --name ^ShutDown$"))
+            Dim main = Xdotool("search --sync --name ^ShutDown$")
+            Assert.NotEmpty(main)
             second = Process.Start(start)
             Dim box = Xdotool("search --sync --name ""^Power Control Timer$""")
             Assert.NotEmpty(box)
             ' The message box closes on the key press, so xdotool's key release finds no window.
             Xdotool("key --window " & box & " Return")
             Assert.True(second.WaitForExit(15000), "the second start did not end")
+            Assert.Equal(0, second.ExitCode)
             Assert.False(first.HasExited)
+            ' The close button, Clzpnl, sits 4 pixels from the right edge of the header; the window
+            ' may be scaled to its font, so the click is placed from the window's width.
+            Dim width = Xdotool("getwindowgeometry --shell " & main).Split(ControlChars.Lf).First(Function(line) line.StartsWith("WIDTH=")).Substring(6)
+            Xdotool("mousemove --window " & main & " " & (CInt(width) - 20) & " 14 click 1")
+            Assert.True(first.WaitForExit(15000), "the first start did not end after its close button")
+            Assert.Equal(0, first.ExitCode)
         Finally
             For Each started In {first, second}
                 If started IsNot Nothing AndAlso Not started.HasExited Then started.Kill()
