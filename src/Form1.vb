@@ -268,6 +268,7 @@ Public Class Form1
         If TextBox1.Text = "" Then
             If TextBox2.Text = "" Then
                 MsgBox("Please enter valid time priod")
+                Exit Sub
             Else
                 ' Whenever either box holds text, hours receives TextBox1's text as is, even when
                 ' that text is empty.
@@ -390,6 +391,7 @@ Public Class Form1
         If TextBox1.Text = "" Then
             If TextBox2.Text = "" Then
                 MsgBox("Please enter valid time priod")
+                Exit Sub
             Else
                 My.Settings.hours = TextBox1.Text
             End If
@@ -423,6 +425,7 @@ Public Class Form1
         If TextBox1.Text = "" Then
             If TextBox2.Text = "" Then
                 MsgBox("Please enter valid time priod")
+                Exit Sub
             Else
                 My.Settings.hours = TextBox1.Text
             End If
@@ -456,6 +459,7 @@ Public Class Form1
         If TextBox1.Text = "" Then
             If TextBox2.Text = "" Then
                 MsgBox("Please enter valid time priod")
+                Exit Sub
             Else
                 My.Settings.hours = TextBox1.Text
             End If

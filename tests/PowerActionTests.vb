@@ -23,19 +23,30 @@ Public Class PowerActionTests
         Assert.Equal(command, WaitForLog())
     End Sub
 
-    <Fact>
-    Sub EmptyTimeStartsNoCountdownAndGoesBackToTheMainWindow()
+    <Theory>
+    <InlineData("Shutdownpnl")>
+    <InlineData("Restartpnl")>
+    <InlineData("Lgofpnl")>
+    <InlineData("lockpnl")>
+    Sub EmptyTimeIsOneErrorAndStartsNoCountdown(panel As String)
         Dim captions As New List(Of String)
+        Dim opened As Boolean = False
         Dim result As String = Nothing
         OnUiThread(Sub()
                        Dim main = App.Forms.Form1
                        main.Show()
-                       Dim box = App.Forms.Showtimer
-                       WhileModal(Function() CloseMessageBoxes(captions), Sub() Raise(main.Shutdownpnl, "OnClick"))
-                       result = String.Join("|", main.Visible, box.Timer1.Enabled, App.Settings.mins)
+                       ' A time stored before stays in the settings.
+                       App.Settings.mins = "5"
+                       WhileModal(Function()
+                                      Dim box = App.Forms.m_Showtimer
+                                      If box IsNot Nothing AndAlso box.Visible Then
+                                          opened = True
+                                          box.Close()
+                                      End If
+                                      Return CloseMessageBoxes(captions)
+                                  End Function, Sub() Raise(main.Controls.Find(panel, True).Single(), "OnClick"))
+                       result = String.Join("|", main.Visible, opened, captions.Count)
                    End Sub)
-        Assert.Equal("True|False|", result)
-        Assert.Equal(3, captions.Count)
-        Assert.Equal("Error", captions.Last())
+        Assert.Equal("True|False|1", result)
     End Sub
 End Class
