@@ -29,7 +29,7 @@ Public Class Showtimer
     ''' cont is 60. It is used both as seconds per minute and as minutes per hour.
     ''' </summary>
     Dim cont = 60
-    Dim timercount As Integer = cont
+    Dim timercount As Integer = cont - 1
     Dim msg As String = "Hello, " & Environment.UserName & ". Your PC will shutdown in " & My.Settings.hours & " : " & My.Settings.mins
     Private Sub Showtimer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' This places the window in the bottom-right corner of the screen's working area, so it
@@ -86,18 +86,8 @@ Public Class Showtimer
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' The label shows timercount before it is decremented, so each cycle reads 60 down to 0.
+        ' The label shows timercount before it is decremented, so each cycle reads 59 down to 0.
         seclbl.Text = timercount.ToString
-        ' After 60 counted minutes the minute label resets to "0" and the hour label goes up by
-        ' one.
-        If minlbl.Text = cont Then
-            minlbl.Text = "0"
-            If hourlbl.Text = "00" Then
-                hourlbl.Text = "1"
-            Else
-                hourlbl.Text += 1
-            End If
-        End If
 
 
         ' A minute is counted each time the seconds label reaches "0". The label text is used as a
@@ -110,6 +100,16 @@ Public Class Showtimer
                 minlbl.Text += 1
             End If
         End If
+        ' After 60 counted minutes the minute label resets to "0" and the hour label goes up by
+        ' one.
+        If minlbl.Text = cont Then
+            minlbl.Text = "0"
+            If hourlbl.Text = "00" Then
+                hourlbl.Text = "1"
+            Else
+                hourlbl.Text += 1
+            End If
+        End If
 
 
         ' This runs once per 60-second cycle. It refreshes the remaining-time message, checks the
@@ -117,15 +117,16 @@ Public Class Showtimer
         If timercount = 0 Then
             If My.Settings.hours = "" Then
             Else
+                ' The setting and label strings are used as numbers to give the minutes left,
+                ' shown as hours and minutes.
+                Dim minsleft = My.Settings.hours * cont + My.Settings.mins - hourlbl.Text * cont - minlbl.Text
                 If My.Settings.hours = "1" Then
-                    ' The setting and label strings are subtracted as numbers to give the time
-                    ' left.
-                    Label1.Text = "Hello, " & Environment.UserName & ". Your PC will " & My.Settings.act & " in " & My.Settings.hours - hourlbl.Text & "hr " & My.Settings.mins - minlbl.Text & "mins"
+                    Label1.Text = "Hello, " & Environment.UserName & ". Your PC will " & My.Settings.act & " in " & minsleft \ cont & "hr " & minsleft Mod cont & "mins"
 
                 Else
                     If hourlbl.Text = "1" Then
 
-                        Label1.Text = "Hello, " & Environment.UserName & ". Your PC will " & My.Settings.act & " in " & My.Settings.hours - hourlbl.Text & "hr " & My.Settings.mins - minlbl.Text & "min"
+                        Label1.Text = "Hello, " & Environment.UserName & ". Your PC will " & My.Settings.act & " in " & minsleft \ cont & "hr " & minsleft Mod cont & "min"
 
                     Else
 
@@ -150,8 +151,8 @@ Public Class Showtimer
             Else
 
             End If
-            ' The timer stays off unless a branch below sets timercount back to cont and enables
-            ' it again.
+            ' The timer stays off unless a branch below sets timercount back to cont - 1 and
+            ' enables it again.
             Timer1.Enabled = False
             If My.Settings.hours = "" Then
 
@@ -164,7 +165,7 @@ Public Class Showtimer
                         If seclbl.Text = cont - My.Settings.secs Then
                             Timer1.Enabled = False
                         Else
-                            timercount = cont
+                            timercount = cont - 1
                             Timer1.Enabled = True
 
                         End If
@@ -201,7 +202,7 @@ Public Class Showtimer
                         Else
                         End If
                     Else
-                        timercount = cont
+                        timercount = cont - 1
                         Timer1.Enabled = True
                     End If
 
@@ -272,11 +273,11 @@ Public Class Showtimer
                         Else
                         End If
                     Else
-                        timercount = cont
+                        timercount = cont - 1
                         Timer1.Enabled = True
                     End If
                 Else
-                    timercount = cont
+                    timercount = cont - 1
                     Timer1.Enabled = True
                 End If
 

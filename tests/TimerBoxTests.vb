@@ -3,29 +3,32 @@ Public Class TimerBoxTests
     Sub CountsAMinuteWhenTheSecondsReachZeroAndSixtyMinutesAsAnHour()
         OnUiThread(Sub()
                        Dim box = OpenBox("2", "5", "ShutDown")
-                       Tick(box, 60)
+                       Tick(box, 59)
                        Assert.Equal("1|00|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
                        Tick(box, 1)
                        Assert.Equal("0|1|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
                        Assert.True(box.Timer1.Enabled)
-                       Tick(box, 59 * 61)
-                       Assert.Equal("60", box.minlbl.Text)
+                       Tick(box, 58 * 60 + 59)
+                       Assert.Equal("1|59|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
                        Tick(box, 1)
-                       Assert.Equal("0|1", box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Assert.Equal("0|0|1", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
                    End Sub)
     End Sub
 
     <Fact>
     Sub HoursAndMinutesTargetFiresOnlyWhenBothMatch()
         File.Delete(LogPath)
-        Dim firedAt As String = Nothing
+        Dim firedAt As New List(Of String)
         OnUiThread(Sub()
-                       Dim box = OpenBox("1", "5", "Lock")
-                       TickUntilStopped(box, 70 * 61)
-                       firedAt = box.hourlbl.Text & ":" & box.minlbl.Text
+                       For Each mins In {"5", "0"}
+                           Dim box = OpenBox("1", mins, "Lock")
+                           TickUntilStopped(box, 70 * 60)
+                           firedAt.Add(box.hourlbl.Text & ":" & box.minlbl.Text)
+                           box.Dispose()
+                       Next
                    End Sub)
-        Assert.Equal("1:5", firedAt)
-        Assert.Equal("Rundll32.exe user32.dll,LockWorkStation", WaitForLog())
+        Assert.Equal({"1:5", "1:0"}, firedAt)
+        Assert.Equal("Rundll32.exe user32.dll,LockWorkStation" & vbLf & "Rundll32.exe user32.dll,LockWorkStation", WaitForLog(2))
     End Sub
 
     <Fact>
@@ -36,7 +39,7 @@ Public Class TimerBoxTests
                            Dim box = OpenBox(time.Split(":"c)(0), time.Split(":"c)(1), "Restart")
                            texts.Add(box.Label1.Text.Substring(box.Label1.Text.IndexOf(" in ")))
                            If time = ":5" Then
-                               Tick(box, 2 * 61)
+                               Tick(box, 2 * 60)
                                texts.Add(box.Label1.Text.Substring(box.Label1.Text.IndexOf(" in ")))
                            End If
                            box.Dispose()
