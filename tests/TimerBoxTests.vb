@@ -3,15 +3,16 @@ Public Class TimerBoxTests
     Sub CountsAMinuteWhenTheSecondsReachZeroAndSixtyMinutesAsAnHour()
         OnUiThread(Sub()
                        Dim box = OpenBox("2", "5", "ShutDown")
+                       Dim labels = Function() box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text
                        Tick(box, 59)
-                       Assert.Equal("1|00|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Assert.Equal("1|00|00", labels())
                        Tick(box, 1)
-                       Assert.Equal("0|1|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Assert.Equal("0|1|00", labels())
                        Assert.True(box.Timer1.Enabled)
                        Tick(box, 58 * 60 + 59)
-                       Assert.Equal("1|59|00", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Assert.Equal("1|59|00", labels())
                        Tick(box, 1)
-                       Assert.Equal("0|0|1", box.seclbl.Text & "|" & box.minlbl.Text & "|" & box.hourlbl.Text)
+                       Assert.Equal("0|0|1", labels())
                    End Sub)
     End Sub
 
