@@ -74,8 +74,12 @@ Module Ui
         Next
     End Sub
 
-    ''' <summary>Stores the values as Form1 does and opens the timer box, here without a modal loop.</summary>
+    ''' <summary>
+    ''' Loads Form1 (which writes the font file the timer box reads), stores the values as Form1
+    ''' does and opens the timer box, here without a modal loop.
+    ''' </summary>
     Function OpenBox(hours As String, mins As String, act As String) As Power_Control_Timer.Showtimer
+        App.Forms.Form1.Show()
         App.Settings.hours = hours
         App.Settings.mins = mins
         App.Settings.secs = "0"
