@@ -40,7 +40,7 @@ Partial Class Form1
         Me.abtlbl = New System.Windows.Forms.Label()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.TextBox2 = New System.Windows.Forms.ComboBox()
+        Me.MinutesComboBox = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
@@ -190,7 +190,7 @@ Partial Class Form1
         Me.Panel1.BackgroundImage = My.Resources.Resources.lblbg
         Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Panel1.Controls.Add(Me.Label4)
-        Me.Panel1.Controls.Add(Me.TextBox2)
+        Me.Panel1.Controls.Add(Me.MinutesComboBox)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.TextBox1)
@@ -209,16 +209,16 @@ Partial Class Form1
         Me.Label4.TabIndex = 6
         Me.Label4.Text = "Set Time -"
         '
-        'TextBox2
+        'MinutesComboBox
         '
-        Me.TextBox2.BackColor = System.Drawing.Color.Silver
-        Me.TextBox2.ForeColor = System.Drawing.Color.OrangeRed
-        Me.TextBox2.FormattingEnabled = True
-        Me.TextBox2.Items.AddRange(New Object() {"5", "10", "15", "20", "25", "30", "35", "40", "45", "50", "55"})
-        Me.TextBox2.Location = New System.Drawing.Point(174, 22)
-        Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(54, 21)
-        Me.TextBox2.TabIndex = 5
+        Me.MinutesComboBox.BackColor = System.Drawing.Color.Silver
+        Me.MinutesComboBox.ForeColor = System.Drawing.Color.OrangeRed
+        Me.MinutesComboBox.FormattingEnabled = True
+        Me.MinutesComboBox.Items.AddRange(New Object() {"5", "10", "15", "20", "25", "30", "35", "40", "45", "50", "55"})
+        Me.MinutesComboBox.Location = New System.Drawing.Point(174, 22)
+        Me.MinutesComboBox.Name = "MinutesComboBox"
+        Me.MinutesComboBox.Size = New System.Drawing.Size(54, 21)
+        Me.MinutesComboBox.TabIndex = 5
         '
         'Label2
         '
@@ -360,7 +360,7 @@ Partial Class Form1
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents TextBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents MinutesComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ShowTimerBoxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -261,12 +261,12 @@ Public Class Form1
             ' With hours "1" and minutes "30" this reads "in 1:30 mins", and with minutes "15"
             ' alone it reads "in 15 mins". The values are raw text, and nothing here parses them
             ' as numbers.
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will ShutDown in " & TextBox1.Text & ":" & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will ShutDown in " & TextBox1.Text & ":" & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         Else
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will ShutDown in " & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will ShutDown in " & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         End If
         If TextBox1.Text = "" Then
-            If TextBox2.Text = "" Then
+            If MinutesComboBox.Text = "" Then
                 MsgBox("Please enter valid time priod")
                 Exit Sub
             Else
@@ -278,14 +278,14 @@ Public Class Form1
             My.Settings.hours = TextBox1.Text
         End If
 
-        If TextBox2.Text = "" Then
+        If MinutesComboBox.Text = "" Then
             If TextBox1.Text = "" Then
                 MsgBox("Please enter valid time priod")
             Else
-                My.Settings.mins = TextBox2.Text
+                My.Settings.mins = MinutesComboBox.Text
             End If
         Else
-            My.Settings.mins = TextBox2.Text
+            My.Settings.mins = MinutesComboBox.Text
         End If
         ' The countdown always starts on a whole minute because secs is reset to "0".
         My.Settings.secs = "0"
@@ -384,12 +384,12 @@ Public Class Form1
     
     Private Sub Restartpnl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Restartpnl.Click
         If TextBox1.Text <> "" Then
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Restart in " & TextBox1.Text & ":" & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Restart in " & TextBox1.Text & ":" & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         Else
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Restart in " & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Restart in " & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         End If
         If TextBox1.Text = "" Then
-            If TextBox2.Text = "" Then
+            If MinutesComboBox.Text = "" Then
                 MsgBox("Please enter valid time priod")
                 Exit Sub
             Else
@@ -399,14 +399,14 @@ Public Class Form1
             My.Settings.hours = TextBox1.Text
         End If
 
-        If TextBox2.Text = "" Then
+        If MinutesComboBox.Text = "" Then
             If TextBox1.Text = "" Then
                 MsgBox("Please enter valid time priod")
             Else
-                My.Settings.mins = TextBox2.Text
+                My.Settings.mins = MinutesComboBox.Text
             End If
         Else
-            My.Settings.mins = TextBox2.Text
+            My.Settings.mins = MinutesComboBox.Text
         End If
         My.Settings.secs = "0"
         My.Settings.Save()
@@ -418,12 +418,12 @@ Public Class Form1
 
     Private Sub Lgofpnl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lgofpnl.Click
         If TextBox1.Text <> "" Then
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Log off in " & TextBox1.Text & ":" & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Log off in " & TextBox1.Text & ":" & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         Else
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Log off in " & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Log off in " & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         End If
         If TextBox1.Text = "" Then
-            If TextBox2.Text = "" Then
+            If MinutesComboBox.Text = "" Then
                 MsgBox("Please enter valid time priod")
                 Exit Sub
             Else
@@ -433,14 +433,14 @@ Public Class Form1
             My.Settings.hours = TextBox1.Text
         End If
 
-        If TextBox2.Text = "" Then
+        If MinutesComboBox.Text = "" Then
             If TextBox1.Text = "" Then
                 MsgBox("Please enter valid time priod")
             Else
-                My.Settings.mins = TextBox2.Text
+                My.Settings.mins = MinutesComboBox.Text
             End If
         Else
-            My.Settings.mins = TextBox2.Text
+            My.Settings.mins = MinutesComboBox.Text
         End If
         My.Settings.secs = "0"
         My.Settings.Save()
@@ -452,12 +452,12 @@ Public Class Form1
 
     Private Sub lockpnl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lockpnl.Click
         If TextBox1.Text <> "" Then
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Lock in " & TextBox1.Text & ":" & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Lock in " & TextBox1.Text & ":" & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         Else
-            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Lock in " & TextBox2.Text & " mins", ToolTipIcon.Info)
+            NotifyIcon1.ShowBalloonTip(5000, "Timer Started Now", "Hello, " & Environment.UserName & " Your PC will Lock in " & MinutesComboBox.Text & " mins", ToolTipIcon.Info)
         End If
         If TextBox1.Text = "" Then
-            If TextBox2.Text = "" Then
+            If MinutesComboBox.Text = "" Then
                 MsgBox("Please enter valid time priod")
                 Exit Sub
             Else
@@ -467,14 +467,14 @@ Public Class Form1
             My.Settings.hours = TextBox1.Text
         End If
 
-        If TextBox2.Text = "" Then
+        If MinutesComboBox.Text = "" Then
             If TextBox1.Text = "" Then
                 MsgBox("Please enter valid time priod")
             Else
-                My.Settings.mins = TextBox2.Text
+                My.Settings.mins = MinutesComboBox.Text
             End If
         Else
-            My.Settings.mins = TextBox2.Text
+            My.Settings.mins = MinutesComboBox.Text
         End If
         My.Settings.secs = "0"
         My.Settings.Save()

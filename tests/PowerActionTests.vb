@@ -10,7 +10,7 @@ Public Class PowerActionTests
         OnUiThread(Sub()
                        Dim main = App.Forms.Form1
                        main.Show()
-                       main.TextBox2.Text = "1"
+                       main.MinutesComboBox.Text = "1"
                        WhileModal(Function()
                                       Dim box = App.Forms.Showtimer
                                       If Not box.Visible Then Return False
