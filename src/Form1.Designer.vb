@@ -30,7 +30,7 @@ Partial Class Form1
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitNowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BGPnl = New System.Windows.Forms.Panel()
-        Me.bdypln = New System.Windows.Forms.Panel()
+        Me.bdypnl = New System.Windows.Forms.Panel()
         Me.slmenupnl = New System.Windows.Forms.Panel()
         Me.extbtn = New System.Windows.Forms.Panel()
         Me.extlbl = New System.Windows.Forms.Label()
@@ -54,7 +54,7 @@ Partial Class Form1
         Me.Clzpnl = New System.Windows.Forms.Panel()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.BGPnl.SuspendLayout()
-        Me.bdypln.SuspendLayout()
+        Me.bdypnl.SuspendLayout()
         Me.slmenupnl.SuspendLayout()
         Me.extbtn.SuspendLayout()
         Me.vwbtn.SuspendLayout()
@@ -100,27 +100,27 @@ Partial Class Form1
         Me.BGPnl.BackColor = System.Drawing.Color.Transparent
         Me.BGPnl.BackgroundImage = My.Resources.Resources.bg1
         Me.BGPnl.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.BGPnl.Controls.Add(Me.bdypln)
+        Me.BGPnl.Controls.Add(Me.bdypnl)
         Me.BGPnl.Controls.Add(Me.headrpnl)
         Me.BGPnl.Location = New System.Drawing.Point(0, 0)
         Me.BGPnl.Name = "BGPnl"
         Me.BGPnl.Size = New System.Drawing.Size(313, 228)
         Me.BGPnl.TabIndex = 6
         '
-        'bdypln
+        'bdypnl
         '
-        Me.bdypln.BackgroundImage = My.Resources.Resources.bg1
-        Me.bdypln.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.bdypln.Controls.Add(Me.slmenupnl)
-        Me.bdypln.Controls.Add(Me.Panel1)
-        Me.bdypln.Controls.Add(Me.lockpnl)
-        Me.bdypln.Controls.Add(Me.Lgofpnl)
-        Me.bdypln.Controls.Add(Me.Restartpnl)
-        Me.bdypln.Controls.Add(Me.Shutdownpnl)
-        Me.bdypln.Location = New System.Drawing.Point(1, 28)
-        Me.bdypln.Name = "bdypln"
-        Me.bdypln.Size = New System.Drawing.Size(312, 201)
-        Me.bdypln.TabIndex = 1
+        Me.bdypnl.BackgroundImage = My.Resources.Resources.bg1
+        Me.bdypnl.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.bdypnl.Controls.Add(Me.slmenupnl)
+        Me.bdypnl.Controls.Add(Me.Panel1)
+        Me.bdypnl.Controls.Add(Me.lockpnl)
+        Me.bdypnl.Controls.Add(Me.Lgofpnl)
+        Me.bdypnl.Controls.Add(Me.Restartpnl)
+        Me.bdypnl.Controls.Add(Me.Shutdownpnl)
+        Me.bdypnl.Location = New System.Drawing.Point(1, 28)
+        Me.bdypnl.Name = "bdypnl"
+        Me.bdypnl.Size = New System.Drawing.Size(312, 201)
+        Me.bdypnl.TabIndex = 1
         '
         'slmenupnl
         '
@@ -341,7 +341,7 @@ Partial Class Form1
         Me.Text = "ShutDown"
         Me.ContextMenuStrip1.ResumeLayout(False)
         Me.BGPnl.ResumeLayout(False)
-        Me.bdypln.ResumeLayout(False)
+        Me.bdypnl.ResumeLayout(False)
         Me.slmenupnl.ResumeLayout(False)
         Me.extbtn.ResumeLayout(False)
         Me.extbtn.PerformLayout()
@@ -367,7 +367,7 @@ Partial Class Form1
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitNowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BGPnl As System.Windows.Forms.Panel
-    Friend WithEvents bdypln As System.Windows.Forms.Panel
+    Friend WithEvents bdypnl As System.Windows.Forms.Panel
     Friend WithEvents lockpnl As System.Windows.Forms.Panel
     Friend WithEvents Lgofpnl As System.Windows.Forms.Panel
     Friend WithEvents Restartpnl As System.Windows.Forms.Panel
