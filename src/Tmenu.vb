@@ -12,10 +12,10 @@ Public Class Tmenu
         ' Division binds before addition, so only a third of the timer box height is added. With a
         ' 183-pixel menu and a 90-pixel timer box, this gives 183 + 30 = 213 pixels above the
         ' bottom of the working area.
-        Dim mnhight As Double = Me.Size.Height + Showtimer.Size.Height / 3
+        Dim mnheight As Double = Me.Size.Height + Showtimer.Size.Height / 3
         ' The Double height is rounded to Integer when it is passed to Point. The menu sits flush
         ' with the right edge of the working area.
-        Me.Location = New Point((My.Computer.Screen.WorkingArea.Right - (mnwidth)), (My.Computer.Screen.WorkingArea.Bottom - (mnhight)))
+        Me.Location = New Point((My.Computer.Screen.WorkingArea.Right - (mnwidth)), (My.Computer.Screen.WorkingArea.Bottom - (mnheight)))
         ' An unchecked box means the timer box is visible, so the label offers to hide it. The
         ' same inverted mapping is used in CheckBox1_CheckedChanged.
         If Not CheckBox1.Checked = True Then
@@ -25,7 +25,7 @@ Public Class Tmenu
         End If
     End Sub
     'Close button in Menu window
-    Private Sub clzbtn_Click_1(sender As Object, e As EventArgs) Handles clzbtn.Click
+    Private Sub clzbtn_Click(sender As Object, e As EventArgs) Handles clzbtn.Click
         Me.Close()
         ' The balloon is shown on Form1's tray icon, which stays alive after this menu closes.
         Form1.NotifyIcon1.ShowBalloonTip(5000, "Timer Box Hided Now", "You can show/Hide Timer Box from trayicon context menu.", ToolTipIcon.Info)
@@ -125,8 +125,8 @@ Public Class Tmenu
             My.Settings.Save()
             Showtimer.Show()
             Dim mnwidth As Integer = Me.Size.Width
-            Dim mnhight As Double = Me.Size.Height + Showtimer.Size.Height / 3
-            Me.Location = New Point((My.Computer.Screen.WorkingArea.Right - (mnwidth)), (My.Computer.Screen.WorkingArea.Bottom - (mnhight)))
+            Dim mnheight As Double = Me.Size.Height + Showtimer.Size.Height / 3
+            Me.Location = New Point((My.Computer.Screen.WorkingArea.Right - (mnwidth)), (My.Computer.Screen.WorkingArea.Bottom - (mnheight)))
         Else
             CheckBox1.Text = "Show Timer Box"
             My.Settings.winstate = "True"
