@@ -36,11 +36,9 @@ Public Class TrayAndMenuTests
     Sub ShowHideTimerBoxHidesAndShowsTheRunningTimerBox()
         Dim seen As New List(Of String)
         OnUiThread(Sub()
-                       Dim main = App.Forms.Form1
-                       main.Show()
-                       App.Settings.mins = "5"
+                       OpenBox("", "5", "ShutDown")
                        App.Settings.winstate = "False"
-                       App.Forms.Showtimer.Show()
+                       Dim main = App.Forms.Form1
                        For i = 1 To 2
                            main.ShowTimerBoxToolStripMenuItem.PerformClick()
                            seen.Add(String.Join("|", App.Forms.Showtimer.Visible, App.Settings.winstate, main.ShowTimerBoxToolStripMenuItem.Text))
